@@ -17,6 +17,9 @@ Partial Class OLMain
 	End Sub
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
+	Public WithEvents Command4 As System.Windows.Forms.Button
+	Public WithEvents Command2 As System.Windows.Forms.Button
+	Public WithEvents Command1 As System.Windows.Forms.Button
 	Public WithEvents Text1 As System.Windows.Forms.TextBox
 	Public WithEvents _ListView1_ColumnHeader_1 As System.Windows.Forms.ColumnHeader
 	Public WithEvents _ListView1_ColumnHeader_2 As System.Windows.Forms.ColumnHeader
@@ -27,6 +30,9 @@ Partial Class OLMain
 	'It can be modified using the Windows Form Designer.
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+		Me.Command4 = New System.Windows.Forms.Button
+		Me.Command2 = New System.Windows.Forms.Button
+		Me.Command1 = New System.Windows.Forms.Button
 		Me.Text1 = New System.Windows.Forms.TextBox
 		Me.ListView1 = New System.Windows.Forms.ListView
 		Me._ListView1_ColumnHeader_1 = New System.Windows.Forms.ColumnHeader
@@ -34,6 +40,30 @@ Partial Class OLMain
 		Me.Label1 = New System.Windows.Forms.Label
 		Me.Label2 = New System.Windows.Forms.Label
 		Me.SuspendLayout()
+		'
+		'Command4
+		'
+		Me.Command4.Location = New System.Drawing.Point(376, 64)
+		Me.Command4.Name = "Command4"
+		Me.Command4.Size = New System.Drawing.Size(100, 30)
+		Me.Command4.TabIndex = 3
+		Me.Command4.Text = "&Debug"
+		'
+		'Command2
+		'
+		Me.Command2.Location = New System.Drawing.Point(376, 256)
+		Me.Command2.Name = "Command2"
+		Me.Command2.Size = New System.Drawing.Size(100, 30)
+		Me.Command2.TabIndex = 6
+		Me.Command2.Text = "&Templates..."
+		'
+		'Command1
+		'
+		Me.Command1.Location = New System.Drawing.Point(376, 28)
+		Me.Command1.Name = "Command1"
+		Me.Command1.Size = New System.Drawing.Size(100, 30)
+		Me.Command1.TabIndex = 2
+		Me.Command1.Text = "&Contacts..."
 		'
 		'Text1
 		'
@@ -82,7 +112,10 @@ Partial Class OLMain
 		'
 		'OLMain
 		'
-		Me.ClientSize = New System.Drawing.Size(376, 366)
+		Me.ClientSize = New System.Drawing.Size(484, 366)
+		Me.Controls.Add(Me.Command4)
+		Me.Controls.Add(Me.Command2)
+		Me.Controls.Add(Me.Command1)
 		Me.Controls.Add(Me.Text1)
 		Me.Controls.Add(Me.ListView1)
 		Me.Controls.Add(Me.Label1)

@@ -1,3 +1,5 @@
+Imports Microsoft.Win32
+
 Public Class AddInTests
     <Fact>
     Public Sub StartupSetsTheSessionAndTheRibbonNamesItsCallbacks()
@@ -7,5 +9,27 @@ Public Class AddInTests
         Assert.Same(olApp.Session, olNS)
         Assert.Equal({"Ribbon_Load", "OnTextButton"}, callbacks)
         Assert.All(callbacks, Sub(name) Assert.NotNull(GetType(SyvoTiaRibbon).GetMethod(name)))
+    End Sub
+
+    <Fact>
+    Public Sub TheSmsWindowOpensModalAndReadsItsSettings()
+        Registry.CurrentUser.CreateSubKey("SOFTWARE") ' always there on Windows
+        Assert.Equal(1, CreateNewKey(RegistryKeyString))
+        SetValue(RegistryKeyString, "DefaultContacts", "Friends")
+        SetValue(RegistryKeyString, "Password", MyEncrypt("pw"))
+        Try
+            SmsWindow(
+                Sub(main)
+                    Assert.True(main.Modal)
+                    Assert.Equal({"Name", "Mobile"}, main.ListView1.Columns.Cast(Of ColumnHeader).Select(Function(c) c.Text))
+                    Assert.Equal(CInt(MAXMSG), main.Text1.MaxLength)
+                    Assert.Equal("Friends", DefaultContacts)
+                    Assert.Equal("pw", Password)
+                    Assert.Equal(EVAL_ACCOUNT, Account)
+                    Assert.Equal(MailAddressString, MailAddress)
+                End Sub)
+        Finally
+            Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\" & RegistryKeyString)
+        End Try
     End Sub
 End Class
