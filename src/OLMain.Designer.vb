@@ -18,6 +18,7 @@ Partial Class OLMain
 	'Required by the Windows Form Designer
 	Private components As System.ComponentModel.IContainer
 	Public WithEvents Command4 As System.Windows.Forms.Button
+	Public WithEvents Command3 As System.Windows.Forms.Button
 	Public WithEvents Command2 As System.Windows.Forms.Button
 	Public WithEvents Command1 As System.Windows.Forms.Button
 	Public WithEvents Text1 As System.Windows.Forms.TextBox
@@ -31,6 +32,7 @@ Partial Class OLMain
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
 		Me.Command4 = New System.Windows.Forms.Button
+		Me.Command3 = New System.Windows.Forms.Button
 		Me.Command2 = New System.Windows.Forms.Button
 		Me.Command1 = New System.Windows.Forms.Button
 		Me.Text1 = New System.Windows.Forms.TextBox
@@ -48,6 +50,14 @@ Partial Class OLMain
 		Me.Command4.Size = New System.Drawing.Size(100, 30)
 		Me.Command4.TabIndex = 3
 		Me.Command4.Text = "&Debug"
+		'
+		'Command3
+		'
+		Me.Command3.Location = New System.Drawing.Point(376, 326)
+		Me.Command3.Name = "Command3"
+		Me.Command3.Size = New System.Drawing.Size(100, 30)
+		Me.Command3.TabIndex = 7
+		Me.Command3.Text = "&Send"
 		'
 		'Command2
 		'
@@ -114,6 +124,7 @@ Partial Class OLMain
 		'
 		Me.ClientSize = New System.Drawing.Size(484, 366)
 		Me.Controls.Add(Me.Command4)
+		Me.Controls.Add(Me.Command3)
 		Me.Controls.Add(Me.Command2)
 		Me.Controls.Add(Me.Command1)
 		Me.Controls.Add(Me.Text1)

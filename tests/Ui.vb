@@ -49,6 +49,19 @@ Friend Module Ui
         Return title
     End Function
 
+    ''' <summary>What open sends: the Outlook stand-in prints each mail it sends.</summary>
+    Friend Function Sent(ByVal open As Action) As String
+        Dim was As IO.TextWriter = Console.Out
+        Dim out As New IO.StringWriter
+        Console.SetOut(out)
+        Try
+            open()
+        Finally
+            Console.SetOut(was)
+        End Try
+        Return out.ToString()
+    End Function
+
     Friend Function Rows(ByVal list As ListView) As String()
         Return list.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "|" & i.SubItems(1).Text).ToArray()
     End Function
