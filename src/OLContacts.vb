@@ -381,7 +381,6 @@ Friend Class OLContacts
         Dim f As Outlook.MAPIFolder
         If colAdressFolders Is Nothing Then
             colAdressFolders = New Collection
-            colAdressFoldersTag = New Collection
             colDistList = New Collection
             pa = olNS.Folders
             objFolder = CType(pa.GetFirst, Outlook.MAPIFolder)
@@ -399,6 +398,7 @@ Friend Class OLContacts
                 objFolder = CType(pa.GetNext, Outlook.MAPIFolder)
             Loop
         End If
+        colAdressFoldersTag = New Collection
         List1.Items.Clear()
         For Each objFolder In colAdressFolders
             pa = objFolder.PropertyAccessor

@@ -55,6 +55,8 @@ Public Class OLDebug
             ' first, then a short "name (parent)" one.
             ListBox1.Items.Add(objFolder.Name & "-" & objFolder.DefaultItemType & "-" & uid & "-" & objFolder.Parent.name & "_" & objFolder.EntryID)
             ListBox1.Items.Add(objFolder.Name + " (" + objFolder.Parent.name + ")")
+            colAdressFoldersTag.Add(objFolder.EntryID)
+            colAdressFoldersTag.Add(objFolder.EntryID)
 
             On Error GoTo 0
         Next
