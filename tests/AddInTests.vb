@@ -29,7 +29,10 @@ Public Class AddInTests
                     Assert.Equal(MailAddressString, MailAddress)
                 End Sub)
         Finally
-            Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\" & RegistryKeyString)
+            Using key As RegistryKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\" & RegistryKeyString, True)
+                key.DeleteValue("DefaultContacts")
+                key.DeleteValue("Password")
+            End Using
         End Try
     End Sub
 End Class
