@@ -24,7 +24,7 @@ Friend Class OLContacts
             If ItemE.Selected = True Then
                 ' With an empty list no search is made, ItemC stays Nothing and the row is added.
                 If lvw2.Items.Count <> 0 Then
-                    ItemC = lvw2.FindItemWithText(ItemE.Text, True, 0)
+                    ItemC = lvw2.FindItemWithText(ItemE.Text, True, 0, False)
                 End If
                 If ItemC Is Nothing Then
                     With lvw2.Items.Add("")
@@ -63,9 +63,9 @@ Friend Class OLContacts
         Dim Z, C As Integer
         udt = New Outlook.Application
         For Each CLI In lvw2.Items
-            ' Which expansion path a distribution entry takes depends on the radio button at
-            ' Select time.
-            If CType(CLI, ListViewItem).ImageKey = "Distribution" And Option2.Checked = True Then
+            ' Which expansion path a distribution entry takes depends on where it was listed:
+            ' address-list entries show "Global Address List" in the Mobile column.
+            If CType(CLI, ListViewItem).ImageKey = "Distribution" And CLI.SubItems.Item(1).Text = "Global Address List" Then
                 myLists = CreateObject("redemption.addresslists")
                 For Z = 0 To myLists.Count - 1
                     myList = myLists.Item(Z)
@@ -80,8 +80,8 @@ Friend Class OLContacts
                                             If myFrmRef.ListView1.Items.Count <> 0 Then
                                                 ' FindItemWithText with True also searches subitems,
                                                 ' so the number is checked against the mobile
-                                                ' column.
-                                                ItemC = myFrmRef.ListView1.FindItemWithText(CType(myentry.Fields(974913566), String), True, 0)
+                                                ' column; False asks for the whole text, not a prefix.
+                                                ItemC = myFrmRef.ListView1.FindItemWithText(CType(myentry.Fields(974913566), String), True, 0, False)
                                             End If
                                             If ItemC Is Nothing Then
                                                 With myFrmRef.ListView1.Items.Add("")
@@ -143,7 +143,7 @@ Friend Class OLContacts
                         If strtel <> "" Then
                             If Not IsDBNull(strtel) Then
                                 If myFrmRef.ListView1.Items.Count <> 0 Then
-                                    ItemC = myFrmRef.ListView1.FindItemWithText(CStr(strtel), True, 0)
+                                    ItemC = myFrmRef.ListView1.FindItemWithText(CStr(strtel), True, 0, False)
                                 End If
                                 If ItemC Is Nothing Then
                                     With myFrmRef.ListView1.Items.Add("")
@@ -160,7 +160,7 @@ Friend Class OLContacts
                 On Error GoTo 0
             Else
                 If myFrmRef.ListView1.Items.Count <> 0 Then
-                    ItemC = myFrmRef.ListView1.FindItemWithText(CType(CLI, ListViewItem).SubItems.Item(1).Text, True, 0)
+                    ItemC = myFrmRef.ListView1.FindItemWithText(CType(CLI, ListViewItem).SubItems.Item(1).Text, True, 0, False)
                 End If
                 If ItemC Is Nothing Then
                     With myFrmRef.ListView1.Items.Add("")
@@ -440,8 +440,9 @@ Friend Class OLContacts
     End Sub
 
     Private Sub List1_SelectedIndexChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles List1.SelectedIndexChanged
-        ' In address-list mode List1 holds one entry with no folder tag, so nothing is loaded.
-        If Option2.Checked = False Then
+        ' In address-list mode List1 holds one entry with no folder tag, so nothing is loaded;
+        ' nor is anything while no entry is selected.
+        If Option2.Checked = False And List1.SelectedIndex >= 0 Then
             Call Loadfolder(List1.Text, colAdressFoldersTag(List1.SelectedIndex + 1))
         End If
     End Sub

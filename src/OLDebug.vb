@@ -17,6 +17,7 @@ Public Class OLDebug
         For Each olrdoStore In olRDOsession.Stores
             ListBox1.Items.Add(olrdoStore.Name & " - " & olrdoStore.PstPath)
         Next
+        olRDOsession.Logoff()
     End Sub
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
@@ -28,6 +29,10 @@ Public Class OLDebug
         colAdressFolders = New Collection
         colAdressFoldersTag = New Collection
         colDistList = New Collection
+        ' Lines already in ListBox1 get an empty tag, so each new line's tag has its index.
+        For i = 1 To ListBox1.Items.Count
+            colAdressFoldersTag.Add("")
+        Next i
         ' GetFirst/GetNext step through the namespace's top-level folders; only their subfolders
         ' go to RecursiveSearch, so the top-level folders themselves never enter colAdressFolders.
         objFolder = olNS.Folders.GetFirst
@@ -154,7 +159,14 @@ Public Class OLDebug
         Dim folderEntryID As String
         ' InStr is 1-based, so subtracting one gives the count of characters before the first
         ' hyphen: for "Contacts-10-..." InStr returns 9 and Substring(0, 8) yields "Contacts".
-        folderName = ListBox1.Text.Substring(0, InStr(ListBox1.Text, "-") - 1)
+        ' The short "name (parent)" line ends at its parent, and its name ends at the last " (".
+        If ListBox1.Text.EndsWith(")") Then
+            folderName = ListBox1.Text.Substring(0, InStrRev(ListBox1.Text, " (") - 1)
+        Else
+            folderName = ListBox1.Text.Substring(0, InStr(ListBox1.Text, "-") - 1)
+        End If
+        ' Store lines added after the last scan have no folder tag, and load nothing.
+        If colAdressFoldersTag Is Nothing OrElse ListBox1.SelectedIndex >= colAdressFoldersTag.Count Then Exit Sub
         ' SelectedIndex is zero-based while a VB Collection is one-based, hence the +1.
         folderEntryID = colAdressFoldersTag(ListBox1.SelectedIndex + 1)
         Loadfolder(folderName, folderEntryID)

@@ -38,6 +38,12 @@ Public Class ContactsTests
                         c.lvw2.Items(0).Selected = True
                         c.Command4.PerformClick()
                         Assert.Equal({"Brown, Carol|+447700900002"}, Rows(c.lvw2))
+                        ' A name that begins another name already added is still a name of its own.
+                        c.List1.SelectedIndex = 2
+                        c.lvw.Items(0).Selected = True
+                        c.lvw.Items(1).Selected = True
+                        c.Command1.PerformClick()
+                        Assert.Equal({"Brown, Carol|+447700900002", "White, Evelyn|+447700900007", "White, Eve|+447700900005"}, Rows(c.lvw2))
                         c.Command3.PerformClick()
                     End Sub)
                 Assert.Empty(main.ListView1.Items)

@@ -6,11 +6,17 @@ Public Class DebugTests
                 main.Command4.PerformClick()
                 Dim debug As OLDebug = Application.OpenForms.OfType(Of OLDebug).Single()
                 Try
-                    debug.Button2.PerformClick()
-                    debug.ListBox1.SelectedIndex = debug.ListBox1.Items.Cast(Of String).ToList().FindIndex(Function(line) line.StartsWith("Friends-"))
-                    Assert.Equal({"Green, Dave|+447700900004"}, Rows(debug.lvw))
                     debug.Button1.PerformClick()
-                    Assert.Equal({"Mailbox - Ann - C:\Mail\ann.pst", "Archive - C:\Mail\archive.pst"}, debug.ListBox1.Items.Cast(Of String).Skip(debug.ListBox1.Items.Count - 2))
+                    Assert.Equal({"Mailbox - Ann - C:\Mail\ann.pst", "Archive - C:\Mail\archive.pst"}, debug.ListBox1.Items.Cast(Of String))
+                    debug.Button2.PerformClick()
+                    Dim lines As List(Of String) = debug.ListBox1.Items.Cast(Of String).ToList()
+                    debug.ListBox1.SelectedIndex = lines.FindIndex(Function(line) line.StartsWith("Friends-"))
+                    Assert.Equal({"Green, Dave|+447700900004"}, Rows(debug.lvw))
+                    debug.ListBox1.SelectedIndex = lines.IndexOf("Old Contacts (Archive)")
+                    Assert.Equal({"White, Evelyn|+447700900007", "White, Eve|+447700900005"}, Rows(debug.lvw))
+                    ' A store line listed after the folders loads no folder.
+                    debug.Button1.PerformClick()
+                    debug.ListBox1.SelectedIndex = debug.ListBox1.Items.Count - 1
                 Finally
                     debug.Close()
                 End Try
