@@ -10,7 +10,7 @@ Module RegFunctions
 
         Try
             regKey = Registry.CurrentUser.OpenSubKey("SOFTWARE", True)
-            regKey.CreateSubKey(sNewKeyName)
+            regKey.CreateSubKey(sNewKeyName).Close()
             regKey.Close()
             CreateNewKey = 1
         Catch ex As Exception

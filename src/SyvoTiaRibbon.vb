@@ -31,11 +31,12 @@ Public Class SyvoTiaRibbon
     End Sub
     ''' <summary>
     ''' The dialog is modal and a new window replaces myFrmRef on every click. The templates form
-    ''' writes into whichever window is current.
+    ''' writes into whichever window is current. The window is disposed once it closes.
     ''' </summary>
     Public Sub OnTextButton(ByVal control As Microsoft.Office.Core.IRibbonControl)
         myFrmRef = New OLMain
         myFrmRef.ShowDialog()
+        myFrmRef.Dispose()
     End Sub
 #End Region
     Private Shared Function GetResourceText(ByVal resourceName As String) As String

@@ -95,6 +95,10 @@ Namespace Global.Redemption
         Public Sub Logon()
         End Sub
 
+        ''' <summary>Nor is there anything to release on logging off.</summary>
+        Public Sub Logoff()
+        End Sub
+
         Public ReadOnly Property Stores As List(Of RDOStore)
             Get
                 Return Mailbox.Stores
