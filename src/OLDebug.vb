@@ -157,6 +157,8 @@ Public Class OLDebug
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim folderName As String
         Dim folderEntryID As String
+        ' Store lines added after the last scan have no folder tag, and load nothing.
+        If colAdressFoldersTag Is Nothing OrElse ListBox1.SelectedIndex >= colAdressFoldersTag.Count Then Exit Sub
         ' InStr is 1-based, so subtracting one gives the count of characters before the first
         ' hyphen: for "Contacts-10-..." InStr returns 9 and Substring(0, 8) yields "Contacts".
         ' The short "name (parent)" line ends at its parent, and its name ends at the last " (".
@@ -165,8 +167,6 @@ Public Class OLDebug
         Else
             folderName = ListBox1.Text.Substring(0, InStr(ListBox1.Text, "-") - 1)
         End If
-        ' Store lines added after the last scan have no folder tag, and load nothing.
-        If colAdressFoldersTag Is Nothing OrElse ListBox1.SelectedIndex >= colAdressFoldersTag.Count Then Exit Sub
         ' SelectedIndex is zero-based while a VB Collection is one-based, hence the +1.
         folderEntryID = colAdressFoldersTag(ListBox1.SelectedIndex + 1)
         Loadfolder(folderName, folderEntryID)
