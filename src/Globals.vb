@@ -25,7 +25,7 @@ Partial Friend NotInheritable Class Globals
             ' Can be assigned once. A second assignment throws NotSupportedException rather than
             ' replacing the add-in.
             If _ThisAddIn Is Nothing Then
-                _ThisAddIn = CType(value, ThisAddIn)
+                _ThisAddIn = value
             Else
                 Throw New NotSupportedException()
             End If

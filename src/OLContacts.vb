@@ -65,7 +65,7 @@ Friend Class OLContacts
         For Each CLI In lvw2.Items
             ' Which expansion path a distribution entry takes depends on where it was listed:
             ' address-list entries show "Global Address List" in the Mobile column.
-            If CType(CLI, ListViewItem).ImageKey = "Distribution" And CLI.SubItems.Item(1).Text = "Global Address List" Then
+            If CLI.ImageKey = "Distribution" And CLI.SubItems.Item(1).Text = "Global Address List" Then
                 myLists = CreateObject("redemption.addresslists")
                 For Z = 0 To myLists.Count - 1
                     myList = myLists.Item(Z)
@@ -73,7 +73,7 @@ Friend Class OLContacts
                         eAddresses = myList.AddressEntries
                         For C = 0 To eAddresses.Count - 1
                             eAddress = eAddresses.Item(C)
-                            If eAddress.Name = CType(CLI, ListViewItem).Text Then
+                            If eAddress.Name = CLI.Text Then
                                 For Each myentry In eAddress.Members
                                     If myentry.Fields(974913566) <> "" Then
                                         If Not IsDBNull(myentry.Fields(974913566)) Then
@@ -102,20 +102,20 @@ Friend Class OLContacts
                         Exit For
                     End If
                 Next Z
-            ElseIf CType(CLI, ListViewItem).ImageKey = "Distribution" Then
+            ElseIf CLI.ImageKey = "Distribution" Then
                 ' Errors are ignored from here to the matching On Error GoTo 0. A failing lookup
                 ' or member read skips that statement instead of stopping the whole Select run.
                 On Error Resume Next
                 MAPIUtils = CreateObject("Redemption.MAPIUtils")
                 dl = CreateObject("Redemption.SafeDistList")
-                dlitem = olNS.GetItemFromID(CType(CLI, ListViewItem).Tag)
+                dlitem = olNS.GetItemFromID(CLI.Tag)
                 If dlitem Is Nothing Then
                     MsgBox("dlitem is nothing")
                 End If
                 ' Falls back to the lists cached by Loadfolder, matched on EntryID.
                 If dlitem Is Nothing Then
                     For Each dlEntry In colDistList
-                        If dlEntry.EntryID = CType(CLI, ListViewItem).Tag Then
+                        If dlEntry.EntryID = CLI.Tag Then
                             dlitem = dlEntry
                             Exit For
                         End If
@@ -143,7 +143,7 @@ Friend Class OLContacts
                         If strtel <> "" Then
                             If Not IsDBNull(strtel) Then
                                 If myFrmRef.ListView1.Items.Count <> 0 Then
-                                    ItemC = myFrmRef.ListView1.FindItemWithText(CStr(strtel), True, 0, False)
+                                    ItemC = myFrmRef.ListView1.FindItemWithText(strtel, True, 0, False)
                                 End If
                                 If ItemC Is Nothing Then
                                     With myFrmRef.ListView1.Items.Add("")
@@ -160,13 +160,13 @@ Friend Class OLContacts
                 On Error GoTo 0
             Else
                 If myFrmRef.ListView1.Items.Count <> 0 Then
-                    ItemC = myFrmRef.ListView1.FindItemWithText(CType(CLI, ListViewItem).SubItems.Item(1).Text, True, 0, False)
+                    ItemC = myFrmRef.ListView1.FindItemWithText(CLI.SubItems.Item(1).Text, True, 0, False)
                 End If
                 If ItemC Is Nothing Then
                     With myFrmRef.ListView1.Items.Add("")
-                        .Text = CType(CLI, ListViewItem).Text
-                        .ImageKey = CType(CLI, ListViewItem).ImageKey
-                        .Tag = CType(CLI, ListViewItem).Tag
+                        .Text = CLI.Text
+                        .ImageKey = CLI.ImageKey
+                        .Tag = CLI.Tag
                         .SubItems.Add(CLI.SubItems.Item(1).Text)
                     End With
                 End If
@@ -215,13 +215,13 @@ Friend Class OLContacts
         If OKToLoadContacts <> 0 Then
             For x = 0 To List1.Items.Count - 1
                 Dim v As String
-                v = VB.LCase(CType(List1.Items(CInt(x)), String))
+                v = VB.LCase(CType(List1.Items(x), String))
                 If v.IndexOf(" (") >= 0 And v.IndexOf(")") >= 0 Then
                     v = v.Substring(0, v.IndexOf(" ("))
                 End If
-                If (DefaultContacts.IndexOf(" (") >= 0 And VB.LCase(CType(List1.Items(CInt(x)), String)) = VB.LCase(DefaultContacts)) _
+                If (DefaultContacts.IndexOf(" (") >= 0 And VB.LCase(CType(List1.Items(x), String)) = VB.LCase(DefaultContacts)) _
                 Or ((DefaultContacts.IndexOf(" (") = -1) And (v = VB.LCase(DefaultContacts.Trim))) Then
-                    List1.SetSelected(CInt(x), True)
+                    List1.SetSelected(x, True)
                     ' colAdressFoldersTag is a 1-based Collection filled in the same order as
                     ' List1, hence the +1.
                     Call Loadfolder(List1.Items(x), colAdressFoldersTag(List1.SelectedIndex + 1))
@@ -306,7 +306,7 @@ Friend Class OLContacts
     ''' flips the order, while another column starts ascending.
     ''' </summary>
     Private Sub lvw_ColumnClick(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvw.ColumnClick
-        Dim clickedCol As ColumnHeader = CType(lvw.Columns(e.Column), ColumnHeader)
+        Dim clickedCol As ColumnHeader = lvw.Columns(e.Column)
         Dim newSortingOrder As SortOrder
 
         If (m_SortingColumn Is Nothing) Then
@@ -339,7 +339,7 @@ Friend Class OLContacts
         lvw.Sort()
     End Sub
     Private Sub lvw2_ColumnClick(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles lvw2.ColumnClick
-        Dim clickedCol As ColumnHeader = CType(lvw2.Columns(e.Column), ColumnHeader)
+        Dim clickedCol As ColumnHeader = lvw2.Columns(e.Column)
         Dim newSortingOrder As SortOrder
 
         If (m_SortingColumn Is Nothing) Then
