@@ -46,7 +46,6 @@ Friend Class OLContacts
     ''' </summary>
     Private Sub Command2_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command2.Click
         Dim CLI As ListViewItem
-        Dim myMain As New OLMain
         Dim myentry As Object
         Dim dlitem As Object
         Dim dlEntry As Outlook.DistListItem
@@ -54,7 +53,6 @@ Friend Class OLContacts
         Dim eAddresses As Redemption.AddressEntries
         Dim myLists As Redemption.AddressLists
         Dim myList As Redemption.AddressList
-        Dim prop As Object
         Dim dl As Redemption.SafeDistList
         Dim t, i, MAPIUtils, cItem As Object
         Dim memo, strtel As String
@@ -121,7 +119,6 @@ Friend Class OLContacts
                         End If
                     Next dlEntry
                 End If
-                prop = 974913566
                 Dim description As Object = 4354S
                 dl.Item = dlitem
                 ' dl.Item must be set first, because these lookups read from that list.
@@ -242,8 +239,6 @@ Friend Class OLContacts
         If fname.IndexOf(" (") >= 0 And fname.IndexOf(")") >= 0 Then
             s = fname.Substring(0, fname.IndexOf(" ("))
         End If
-        Dim xItem As Integer
-        xItem = 1
         For Each ItemC In colAdressFolders
             If (xEntryId = "" And CStr(ItemC.Name) = s) Or _
                 (xEntryId <> "" And CStr(ItemC.Name) = s And CStr(ItemC.EntryId) = xEntryId) Then
@@ -288,7 +283,6 @@ Friend Class OLContacts
                 Next i
                 Exit For
             End If
-            xItem = xItem + 1
         Next ItemC
     End Sub
 

@@ -48,7 +48,7 @@ Public Class OLDebug
             On Error GoTo 0
             objFolder = olNS.Folders.GetNext
         Loop
-        Dim olRDOsession, olrdoList
+        Dim olRDOsession
         For Each objFolder In colAdressFolders
             ' olRDOsession holds the folder's PropertyAccessor here; if GetProperty fails the
             ' error is suppressed, the assignment is skipped and uid keeps "UNKNOWN".
@@ -83,9 +83,6 @@ Public Class OLDebug
             Next i
         End If
         On Error GoTo 0
-        Exit Sub
-        Err.Clear()
-        On Error GoTo 0
 
     End Sub
     ''' <summary>
@@ -100,11 +97,8 @@ Public Class OLDebug
         Dim objFolder As Object
         Dim tmpItem As Outlook.DistListItem
         Dim instcnt As Short
-        Dim i As Integer
-
         lvw.Items.Clear()
 
-        i = 1
         For Each objFolder In colAdressFolders
             'If the Name (Descriptor) and EntryID matches then we found it
             If (xEntryId = "" And objFolder.Name = fname) Or (xEntryId <> "" And objFolder.Name = fname And objFolder.EntryId = xEntryId) Then
@@ -148,7 +142,6 @@ Public Class OLDebug
 
                 Exit For
             End If
-            i = i + 1
         Next
 
 

@@ -101,7 +101,6 @@ Partial Friend Class OLTSSMSTemplates
                         TNL(TNCnt - 1) = Line
                         ' Replace strips every "%LABEL%" in the line, not only the prefix.
                         List1.Items.Add(Replace(Line, "%LABEL%", ""))
-                        Line = ""
                         Line = reader.ReadLine
                         TNA(TNCnt - 1) = Line
                     End If
