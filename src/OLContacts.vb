@@ -56,10 +56,10 @@ Friend Class OLContacts
         Dim dl As Redemption.SafeDistList
         Dim t, i, MAPIUtils, cItem As Object
         Dim memo, strtel As String
-        Dim udt As Outlook.Application
+        Dim olApplication As Outlook.Application
         Dim ItemC As ListViewItem
         Dim Z, C As Integer
-        udt = New Outlook.Application
+        olApplication = New Outlook.Application
         For Each CLI In lvw2.Items
             ' Which expansion path a distribution entry takes depends on where it was listed:
             ' address-list entries show "Global Address List" in the Mobile column.
@@ -119,14 +119,14 @@ Friend Class OLContacts
                         End If
                     Next dlEntry
                 End If
-                Dim description As Object = 4354S
+                Dim propertyType As Object = 4354S
                 dl.Item = dlitem
                 ' dl.Item must be set first, because these lookups read from that list.
                 t = dl.GetIDsFromNames("{00062004-0000-0000-C000-000000000046}", &H8055S)
                 ' The named-property id from the lookup is bitwise OR'd with 4354 to build the
                 ' property tag read on the next line. The result is walked as an array of binary
                 ' entries.
-                t = t Or description
+                t = t Or propertyType
                 i = dl(t)
                 For C = LBound(i) To UBound(i)
                     memo = MAPIUtils.HrArrayToString(i(C))
@@ -135,7 +135,7 @@ Friend Class OLContacts
                     ' 90-character string leaves 48 characters. Other entries are skipped.
                     If Mid(memo, 1, 42) = "00000000C091ADD3519DCF11A4A900AA0047FAA4C3" Then
                         memo = memo.Substring(42)
-                        cItem = udt.Application.Session.GetItemFromID(memo, Reflection.Missing.Value)
+                        cItem = olApplication.Application.Session.GetItemFromID(memo, Reflection.Missing.Value)
                         strtel = CStr(cItem.MobileTelephoneNumber)
                         If strtel <> "" Then
                             If Not IsDBNull(strtel) Then

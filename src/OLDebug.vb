@@ -48,14 +48,14 @@ Public Class OLDebug
             On Error GoTo 0
             objFolder = olNS.Folders.GetNext
         Loop
-        Dim olRDOsession
+        Dim propertyAccessor
         For Each objFolder In colAdressFolders
-            ' olRDOsession holds the folder's PropertyAccessor here; if GetProperty fails the
-            ' error is suppressed, the assignment is skipped and uid keeps "UNKNOWN".
-            olRDOsession = objFolder.PropertyAccessor
+            ' If GetProperty fails the error is suppressed, the assignment is skipped and uid
+            ' keeps "UNKNOWN".
+            propertyAccessor = objFolder.PropertyAccessor
             Dim uid As String = "UNKNOWN"
             On Error Resume Next
-            uid = olRDOsession.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x3613001F")
+            uid = propertyAccessor.GetProperty("http://schemas.microsoft.com/mapi/proptag/0x3613001F")
             ' Each folder yields two lines: a detailed one joined by hyphens with the folder name
             ' first, then a short "name (parent)" one.
             ListBox1.Items.Add(objFolder.Name & "-" & objFolder.DefaultItemType & "-" & uid & "-" & objFolder.Parent.name & "_" & objFolder.EntryID)
